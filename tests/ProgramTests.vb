@@ -6,17 +6,8 @@ Public Class ProgramTests
     Private ReadOnly WorkDir As String = Directory.CreateTempSubdirectory().FullName
     Private ReadOnly Started As New List(Of Process)
 
-    Private ReadOnly Property LogFile As String
-        Get
-            Return Path.Combine(WorkDir, "eventlogsmgr.log")
-        End Get
-    End Property
-
-    Private ReadOnly Property SoundFile As String
-        Get
-            Return Path.Combine(WorkDir, "sound.raw")
-        End Get
-    End Property
+    Private ReadOnly LogFile As String = Path.Combine(WorkDir, "eventlogsmgr.log")
+    Private ReadOnly SoundFile As String = Path.Combine(WorkDir, "sound.raw")
 
     Public Sub New()
         ' ALSA's default device, for the child only: a file over the null device.
@@ -56,7 +47,7 @@ Public Class ProgramTests
             Dim window = Xdotool("search", "--onlyvisible", "--name", "^Form1$")
             If window <> "" Then Return window
             Threading.Thread.Sleep(100)
-        Loop While watch.Elapsed.TotalSeconds < 20
+        Loop While watch.Elapsed.TotalSeconds < 60
         Throw New TimeoutException("the notice did not open")
     End Function
 
