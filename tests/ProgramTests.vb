@@ -8,10 +8,11 @@ Public Class ProgramTests
 
     Private ReadOnly LogFile As String = Path.Combine(WorkDir, "eventlogsmgr.log")
     Private ReadOnly SoundFile As String = Path.Combine(WorkDir, "sound.raw")
+    Private ReadOnly AlsaConfig As String = Path.Combine(WorkDir, "asound.conf")
 
     Public Sub New()
         ' ALSA's default device, for the child only: a file over the null device.
-        File.WriteAllText(Path.Combine(WorkDir, "asound.conf"), "pcm.!default { type file slave.pcm { type null } file """ & SoundFile & """ format ""raw"" }")
+        File.WriteAllText(AlsaConfig, "pcm.!default { type file slave.pcm { type null } file """ & SoundFile & """ format ""raw"" }")
     End Sub
 
     Private Function Start(ParamArray args As String()) As Process
@@ -21,7 +22,7 @@ Public Class ProgramTests
             info.ArgumentList.Add(arg)
         Next
         info.Environment("MONO_IOMAP") = "all"
-        info.Environment("ALSA_CONFIG_PATH") = Path.Combine(WorkDir, "asound.conf")
+        info.Environment("ALSA_CONFIG_PATH") = AlsaConfig
         Dim program = Process.Start(info)
         Started.Add(program)
         Return program
