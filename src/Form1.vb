@@ -25,6 +25,7 @@ Public Class Form1
             bmpScreenShot = New Bitmap(Screen.PrimaryScreen.Bounds.Width, Screen.PrimaryScreen.Bounds.Height)
             gfxScreenshot = Graphics.FromImage(bmpScreenShot)
             gfxScreenshot.CopyFromScreen(New Point(0, 0), New Point(0, 0), New Size(Screen.PrimaryScreen.Bounds.Width, Screen.PrimaryScreen.Bounds.Height))
+            gfxScreenshot.Dispose()
             infoshow.Top = (My.Computer.Screen.WorkingArea.Height - infoshow.Height) / 2
             infoshow.Left = (Me.Width - infoshow.Width) / 2
             Me.BackgroundImage = bmpScreenShot
