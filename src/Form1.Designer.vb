@@ -30,7 +30,7 @@ Partial Class Form1
         Me.Button1 = New System.Windows.Forms.Button()
         Me.info = New System.Windows.Forms.Label()
         Me.wait_to_mk_op = New System.Windows.Forms.Timer(Me.components)
-        Me.close = New System.Windows.Forms.Timer(Me.components)
+        Me.wait_to_close = New System.Windows.Forms.Timer(Me.components)
         Me.mkblack.SuspendLayout()
         Me.infoshow.SuspendLayout()
         Me.SuspendLayout()
@@ -96,10 +96,10 @@ Partial Class Form1
         Me.wait_to_mk_op.Enabled = True
         Me.wait_to_mk_op.Interval = 1000
         '
-        'close
+        'wait_to_close
         '
-        Me.close.Enabled = True
-        Me.close.Interval = 60000
+        Me.wait_to_close.Enabled = True
+        Me.wait_to_close.Interval = 60000
         '
         'Form1
         '
@@ -129,5 +129,5 @@ Partial Class Form1
     Friend WithEvents info As Label
     Friend WithEvents Label1 As Label
     Friend WithEvents wait_to_mk_op As Timer
-    Friend WithEvents close As Timer
+    Friend WithEvents wait_to_close As Timer
 End Class

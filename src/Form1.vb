@@ -56,7 +56,7 @@ L0:
     ''' <summary>
     ''' Fires 60000 ms after start, so the notice closes after one minute.
     ''' </summary>
-    Private Sub close_Tick(sender As Object, e As EventArgs) Handles close.Tick
+    Private Sub wait_to_close_Tick(sender As Object, e As EventArgs) Handles wait_to_close.Tick
         Me.Opacity = 0
         Me.Dispose()
     End Sub
