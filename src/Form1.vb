@@ -11,9 +11,9 @@ Public Class Form1
     End Sub
 
     Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        ' A missing first argument throws on the next line and jumps to L0, so the form closes
+        ' A missing first argument throws on the next line and jumps to Quit, so the form closes
         ' without showing.
-        On Error GoTo L0
+        On Error GoTo Quit
         ' The argument is "alwstart" plus the name, e.g. "alwstartPaint" shows "Paint".
         If Mid(My.Application.CommandLineArgs(0), 1, 8) = "alwstart" Then
             Me.Top = 0
@@ -35,7 +35,7 @@ Public Class Form1
             media.Stream = My.Resources.media.CtrlMedia
             Exit Sub
         End If
-L0:
+Quit:
         Me.Dispose()
     End Sub
 
