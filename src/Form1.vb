@@ -30,8 +30,7 @@ Public Class Form1
             infoshow.Left = (Me.Width - infoshow.Width) / 2
             Me.BackgroundImage = bmpScreenShot
             info.Text = Mid(My.Application.CommandLineArgs(0), 9)
-            Dim text2 As String = "软件控制提示（" & info.Text & ")"
-            System.Diagnostics.Process.Start(Application.StartupPath & "\eventlogsmgr.exe", Windows.Forms.Application.ProductName & text2)
+            System.Diagnostics.Process.Start(Application.StartupPath & "\eventlogsmgr.exe", Application.ProductName & "软件控制提示（" & info.Text & ")")
             media.Stream = My.Resources.media.CtrlMedia
             Exit Sub
         End If
